@@ -16,13 +16,15 @@ Public Class codding
 
 
     Public Function makecode() As Boolean
+        Dim streamin As FileStream = Nothing
+        Dim streamout As FileStream = Nothing
         Try
             m_codeok = False
 
             Call readkey()
 
-            Dim streamin As New FileStream(m_pathin, FileMode.Open)
-            Dim streamout As New FileStream(m_pathout, FileMode.Create)
+            streamin = New FileStream(m_pathin, FileMode.Open)
+            streamout = New FileStream(m_pathout, FileMode.Create)
             Dim readin As BinaryReader = New BinaryReader(streamin)
             Dim writeout As BinaryWriter = New BinaryWriter(streamout)
 
@@ -53,7 +55,7 @@ Public Class codding
             inc = FileLen(m_pathin) / 100
             bar = inc
             For i = 0 To (FileLen(m_pathin) - 1)
-                If MainForm.stopping = True Then Stop
+                If MainForm.stopping = True Then Throw New OperationCanceledException
                 If bar < i Then
                     bar = bar + inc
                     MainForm.progressBar1.Value = MainForm.progressBar1.Value + 1
@@ -89,6 +91,8 @@ Public Class codding
             MainForm.progressBar1.Value = 0
             Return m_codeok
         Catch ex As Exception
+            If streamin IsNot Nothing Then streamin.Close()
+            If streamout IsNot Nothing Then streamout.Close()
             MsgBox("Chyba při vlastnám šifrování" & vbCrLf & ex.Message)
             m_codeok = False
             Return m_codeok

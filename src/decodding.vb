@@ -16,13 +16,15 @@ Public Class decodding
 
 
     Public Function makedecode() As Boolean
+        Dim streamin As FileStream = Nothing
+        Dim streamout As FileStream = Nothing
         Try
             m_decodeok = False
 
             Call readkey()
 
-            Dim streamin As New FileStream(m_pathin, FileMode.Open)
-            Dim streamout As New FileStream(m_pathout, FileMode.Create)
+            streamin = New FileStream(m_pathin, FileMode.Open)
+            streamout = New FileStream(m_pathout, FileMode.Create)
             Dim readin As BinaryReader = New BinaryReader(streamin)
             Dim writeout As BinaryWriter = New BinaryWriter(streamout)
 
@@ -88,6 +90,8 @@ Public Class decodding
             MainForm.progressBar1.Value = 0
             Return m_decodeok
         Catch ex As Exception
+            If streamin IsNot Nothing Then streamin.Close()
+            If streamout IsNot Nothing Then streamout.Close()
             MsgBox("Chyba při vlastnám dešifrování" & vbCrLf & ex.Message)
             m_decodeok = False
             Return m_decodeok

@@ -10,10 +10,11 @@ Public Class destroying
 
 
     Public Function destroy() As Boolean
+        Dim streamin As FileStream = Nothing
         Try
             m_destroyok = False
 
-            Dim streamin As New FileStream(m_path, FileMode.OpenOrCreate)
+            streamin = New FileStream(m_path, FileMode.OpenOrCreate)
             Dim writeout As BinaryWriter = New BinaryWriter(streamin)
 
             Dim i As Integer
@@ -29,7 +30,7 @@ Public Class destroying
             Dim random As New Random
 
             For i = 0 To (FileLen(m_path) - 1)
-                If MainForm.stopping = True Then Stop
+                If MainForm.stopping = True Then Throw New OperationCanceledException
                 If bar < i Then
                     bar = bar + inc
                     MainForm.progressBar1.Value = MainForm.progressBar1.Value + 1
@@ -48,6 +49,7 @@ Public Class destroying
 
             Return m_destroyok
         Catch ex As Exception
+            If streamin IsNot Nothing Then streamin.Close()
             MsgBox("Chyba při vlastnám šifrování" & vbCrLf & ex.Message)
             m_destroyok = False
             Return m_destroyok

@@ -88,4 +88,21 @@ Public Class JobTests
         Assert.False(ok)
     End Sub
 
+    <Fact>
+    Public Sub StoppingCancelsEncryptAndDestroyAndFreesTheFiles()
+        fill(plain)
+        form.stopping = True
+        Try
+            ' Each shows its error box, writes nothing and leaves its files free.
+            Assert.Equal(1, boxes(AddressOf form.buttonCode.PerformClick))
+            Assert.Empty(IO.File.ReadAllBytes(form.textBoxOut.Text))
+            IO.File.Open(form.textBoxOut.Text, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+            Assert.Equal(1, boxes(AddressOf form.buttonDestroy.PerformClick))
+            IO.File.Open(form.textBoxIn.Text, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+            Assert.Equal(plain, IO.File.ReadAllBytes(form.textBoxIn.Text))
+        Finally
+            form.stopping = False
+        End Try
+    End Sub
+
 End Class
