@@ -82,11 +82,11 @@ Public Class codding
 
             Next
 
-            If MainForm.checkBox2.Checked = False Then MessageBox.Show("Hotovo")
             readin.Close()
             writeout.Close()
             streamout.Close()
             streamin.Close()
+            If MainForm.checkBox2.Checked = False Then MessageBox.Show("Hotovo")
             m_codeok = True
             MainForm.progressBar1.Value = 0
             Return m_codeok
@@ -138,6 +138,7 @@ Public Class codding
             stream.Close()
         Catch ex As Exception
             MsgBox("Chyba při načítání klíčů" & vbCrLf & ex.Message)
+            Throw
         End Try
     End Sub
 

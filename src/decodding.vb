@@ -81,11 +81,11 @@ Public Class decodding
 
             Next
 
-            If MainForm.checkBox2.Checked = False Then MessageBox.Show("Hotovo")
             readin.Close()
             writeout.Close()
             streamout.Close()
             streamin.Close()
+            If MainForm.checkBox2.Checked = False Then MessageBox.Show("Hotovo")
             m_decodeok = True
             MainForm.progressBar1.Value = 0
             Return m_decodeok
@@ -137,6 +137,7 @@ Public Class decodding
             stream.Close()
         Catch ex As Exception
             MsgBox("Chyba při načítání klíčů" & vbCrLf & ex.Message)
+            Throw
         End Try
     End Sub
 

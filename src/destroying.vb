@@ -35,15 +35,15 @@ Public Class destroying
                     bar = bar + inc
                     MainForm.progressBar1.Value = MainForm.progressBar1.Value + 1
                 End If
-                asci = CType(random.Next(0, 255), Byte)
+                asci = CType(random.Next(0, 256), Byte)
                 writeout.Write(asci)
             Next
 
-            MessageBox.Show("Hotovo")
             writeout.Close()
             streamin.Close()
             m_destroyok = True
             File.Delete(m_path)
+            MessageBox.Show("Hotovo")
 
             MainForm.progressBar1.Value = 0
 
